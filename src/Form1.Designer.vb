@@ -253,7 +253,9 @@ Partial Class Form1
         '
         'lblFirstName
         '
+        Me.lblFirstName.AutoSize = True
         Me.lblFirstName.Location = New System.Drawing.Point(20, 30)
+        Me.lblFirstName.Text = "First Name:"
         '
         'txtFirstName
         '
@@ -261,7 +263,9 @@ Partial Class Form1
         '
         'lblLastName
         '
+        Me.lblLastName.AutoSize = True
         Me.lblLastName.Location = New System.Drawing.Point(20, 60)
+        Me.lblLastName.Text = "Last Name:"
         '
         'txtLastName
         '
@@ -269,7 +273,9 @@ Partial Class Form1
         '
         'lblDOB
         '
+        Me.lblDOB.AutoSize = True
         Me.lblDOB.Location = New System.Drawing.Point(20, 90)
+        Me.lblDOB.Text = "Date of Birth:"
         '
         'dtpDOB
         '
@@ -277,7 +283,9 @@ Partial Class Form1
         '
         'lblNationality
         '
+        Me.lblNationality.AutoSize = True
         Me.lblNationality.Location = New System.Drawing.Point(20, 120)
+        Me.lblNationality.Text = "Nationality:"
         '
         'txtNationality
         '
@@ -285,7 +293,9 @@ Partial Class Form1
         '
         'lblEmail
         '
+        Me.lblEmail.AutoSize = True
         Me.lblEmail.Location = New System.Drawing.Point(20, 150)
+        Me.lblEmail.Text = "Email:"
         '
         'txtEmail
         '
@@ -293,7 +303,9 @@ Partial Class Form1
         '
         'lblPhone
         '
+        Me.lblPhone.AutoSize = True
         Me.lblPhone.Location = New System.Drawing.Point(20, 180)
+        Me.lblPhone.Text = "Phone:"
         '
         'txtPhone
         '
@@ -302,14 +314,17 @@ Partial Class Form1
         'btnSavePatient
         '
         Me.btnSavePatient.Location = New System.Drawing.Point(20, 230)
+        Me.btnSavePatient.Text = "Save"
         '
         'btnDeletePatient
         '
         Me.btnDeletePatient.Location = New System.Drawing.Point(120, 230)
+        Me.btnDeletePatient.Text = "Delete"
         '
         'btnNewPatient
         '
         Me.btnNewPatient.Location = New System.Drawing.Point(220, 230)
+        Me.btnNewPatient.Text = "New"
         '
         'TabStudies
         '
@@ -374,7 +389,9 @@ Partial Class Form1
         '
         'lblProtocolID
         '
+        Me.lblProtocolID.AutoSize = True
         Me.lblProtocolID.Location = New System.Drawing.Point(20, 30)
+        Me.lblProtocolID.Text = "Protocol ID:"
         '
         'txtProtocolID
         '
@@ -382,7 +399,9 @@ Partial Class Form1
         '
         'lblTitle
         '
+        Me.lblTitle.AutoSize = True
         Me.lblTitle.Location = New System.Drawing.Point(20, 60)
+        Me.lblTitle.Text = "Title:"
         '
         'txtTitle
         '
@@ -390,7 +409,9 @@ Partial Class Form1
         '
         'lblPhase
         '
+        Me.lblPhase.AutoSize = True
         Me.lblPhase.Location = New System.Drawing.Point(20, 90)
+        Me.lblPhase.Text = "Phase:"
         '
         'txtPhase
         '
@@ -398,7 +419,9 @@ Partial Class Form1
         '
         'lblDescription
         '
+        Me.lblDescription.AutoSize = True
         Me.lblDescription.Location = New System.Drawing.Point(20, 120)
+        Me.lblDescription.Text = "Description:"
         '
         'txtDescription
         '
@@ -407,6 +430,8 @@ Partial Class Form1
         'btnSaveStudy
         '
         Me.btnSaveStudy.Location = New System.Drawing.Point(20, 160)
+        Me.btnSaveStudy.Size = New System.Drawing.Size(100, 30)
+        Me.btnSaveStudy.Text = "Save Study"
         '
         'TabConsents
         '
@@ -469,11 +494,13 @@ Partial Class Form1
         Me.grpConsentCreation.Size = New System.Drawing.Size(572, 633)
         Me.grpConsentCreation.TabIndex = 0
         Me.grpConsentCreation.TabStop = False
-        Me.grpConsentCreation.Text = "Draft & E-Sign Consent Form"
+        Me.grpConsentCreation.Text = "Draft && E-Sign Consent Form"
         '
         'lblSelectPatient
         '
+        Me.lblSelectPatient.AutoSize = True
         Me.lblSelectPatient.Location = New System.Drawing.Point(20, 30)
+        Me.lblSelectPatient.Text = "Patient:"
         '
         'cmbPatient
         '
@@ -482,7 +509,9 @@ Partial Class Form1
         '
         'lblSelectStudy
         '
+        Me.lblSelectStudy.AutoSize = True
         Me.lblSelectStudy.Location = New System.Drawing.Point(20, 60)
+        Me.lblSelectStudy.Text = "Study:"
         '
         'cmbStudy
         '
@@ -491,7 +520,9 @@ Partial Class Form1
         '
         'lblVersion
         '
+        Me.lblVersion.AutoSize = True
         Me.lblVersion.Location = New System.Drawing.Point(20, 90)
+        Me.lblVersion.Text = "Version:"
         '
         'txtVersion
         '
@@ -499,7 +530,9 @@ Partial Class Form1
         '
         'lblConsentText
         '
+        Me.lblConsentText.AutoSize = True
         Me.lblConsentText.Location = New System.Drawing.Point(20, 120)
+        Me.lblConsentText.Text = "Consent Text:"
         '
         'rtxtConsentText
         '
@@ -509,7 +542,9 @@ Partial Class Form1
         '
         'lblSignerPass
         '
+        Me.lblSignerPass.AutoSize = True
         Me.lblSignerPass.Location = New System.Drawing.Point(20, 460)
+        Me.lblSignerPass.Text = "Signer Password:"
         '
         'txtSignerPass
         '
@@ -519,10 +554,14 @@ Partial Class Form1
         'btnExportConsent
         '
         Me.btnExportConsent.Location = New System.Drawing.Point(20, 500)
+        Me.btnExportConsent.Size = New System.Drawing.Size(150, 30)
+        Me.btnExportConsent.Text = "Export Consent"
         '
         'btnSignConsent
         '
         Me.btnSignConsent.Location = New System.Drawing.Point(200, 500)
+        Me.btnSignConsent.Size = New System.Drawing.Size(150, 30)
+        Me.btnSignConsent.Text = "Sign && Timestamp"
         '
         'TabAudit
         '
@@ -582,7 +621,9 @@ Partial Class Form1
         '
         'lblSelectAudit
         '
+        Me.lblSelectAudit.AutoSize = True
         Me.lblSelectAudit.Location = New System.Drawing.Point(20, 30)
+        Me.lblSelectAudit.Text = "Select Consent:"
         '
         'cmbAudit
         '
@@ -591,7 +632,9 @@ Partial Class Form1
         '
         'lblResult
         '
+        Me.lblResult.AutoSize = True
         Me.lblResult.Location = New System.Drawing.Point(20, 70)
+        Me.lblResult.Text = "Verification Report:"
         '
         'rtxtReport
         '
@@ -602,6 +645,8 @@ Partial Class Form1
         'btnVerifyAudit
         '
         Me.btnVerifyAudit.Location = New System.Drawing.Point(20, 510)
+        Me.btnVerifyAudit.Size = New System.Drawing.Size(150, 30)
+        Me.btnVerifyAudit.Text = "Verify Signature"
         '
         'MainStatusStrip
         '
@@ -672,10 +717,46 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents MainMenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GenerateNewRSAKeysToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNewPatient As System.Windows.Forms.Button
+    Friend WithEvents btnSavePatient As System.Windows.Forms.Button
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents lblPhone As System.Windows.Forms.Label
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents lblEmail As System.Windows.Forms.Label
+    Friend WithEvents dtpDOB As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblDOB As System.Windows.Forms.Label
+    Friend WithEvents txtNationality As System.Windows.Forms.TextBox
+    Friend WithEvents lblNationality As System.Windows.Forms.Label
+    Friend WithEvents txtLastName As System.Windows.Forms.TextBox
+    Friend WithEvents lblLastName As System.Windows.Forms.Label
+    Friend WithEvents txtFirstName As System.Windows.Forms.TextBox
+    Friend WithEvents lblFirstName As System.Windows.Forms.Label
+    Friend WithEvents btnSaveStudy As System.Windows.Forms.Button
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents txtPhase As System.Windows.Forms.TextBox
+    Friend WithEvents lblPhase As System.Windows.Forms.Label
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtProtocolID As System.Windows.Forms.TextBox
+    Friend WithEvents lblProtocolID As System.Windows.Forms.Label
+    Friend WithEvents btnSignConsent As System.Windows.Forms.Button
+    Friend WithEvents btnExportConsent As System.Windows.Forms.Button
+    Friend WithEvents txtSignerPass As System.Windows.Forms.TextBox
+    Friend WithEvents lblSignerPass As System.Windows.Forms.Label
+    Friend WithEvents rtxtConsentText As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblConsentText As System.Windows.Forms.Label
+    Friend WithEvents cmbStudy As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectStudy As System.Windows.Forms.Label
+    Friend WithEvents cmbPatient As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectPatient As System.Windows.Forms.Label
+    Friend WithEvents txtVersion As System.Windows.Forms.TextBox
+    Friend WithEvents lblVersion As System.Windows.Forms.Label
+    Friend WithEvents btnVerifyAudit As System.Windows.Forms.Button
+    Friend WithEvents rtxtReport As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblResult As System.Windows.Forms.Label
+    Friend WithEvents cmbAudit As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectAudit As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
 End Class

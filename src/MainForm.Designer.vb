@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class MainForm
+Partial Class Form1
     Inherits System.Windows.Forms.Form
 
     Public Sub New()
@@ -17,9 +17,6 @@ Partial Class MainForm
             MyBase.Dispose(disposing)
         End Try
     End Sub
-
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents MainMenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
