@@ -3,6 +3,7 @@ Partial Class Form1
     ''' <summary>The folder that holds the data file and the signing key.</summary>
     Friend Shared DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "ClinicalTrialConsentManager")
     Friend Data As ConsentData
+    Friend Signer As ConsentSigner
 
     Shared Sub Main()
         Application.Run(New Form1())
@@ -10,9 +11,12 @@ Partial Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Data = New ConsentData(DataFolder)
+        Signer = New ConsentSigner(Path.Combine(DataFolder, "SigningKey.xml"))
         dgvPatients.DataSource = Data.Tables("Patients")
         dgvPatients.Columns("FullName").Visible = False
         dgvStudies.DataSource = Data.Tables("Studies")
+        dgvConsents.DataSource = Data.Tables("Consents")
+        dgvConsents.Columns("Label").Visible = False
         dgvAuditLogs.DataSource = Data.Tables("AuditLog")
         cmbPatient.DataSource = New DataView(Data.Tables("Patients"))
         cmbPatient.DisplayMember = "FullName"
@@ -115,5 +119,61 @@ Partial Class Form1
         Data.Audit(If(isNew, "Study added", "Study updated"), study("ProtocolID") & " " & study("Title"))
         Return Nothing
     End Function
+
+    Private Sub btnSignConsent_Click(sender As Object, e As EventArgs) Handles btnSignConsent.Click
+        Dim problem = SignConsent()
+        If problem IsNot Nothing Then Warn(problem)
+    End Sub
+
+    ''' <summary>Signs and stores a consent; the password is required but never stored. Returns why it refused, or Nothing.</summary>
+    Friend Function SignConsent() As String
+        If cmbPatient.SelectedItem Is Nothing OrElse cmbStudy.SelectedItem Is Nothing OrElse String.IsNullOrWhiteSpace(txtVersion.Text) OrElse
+           String.IsNullOrWhiteSpace(rtxtConsentText.Text) OrElse txtSignerPass.Text = "" Then
+            Return "Select a patient and a study, and enter the version, the consent text and the signer's password."
+        End If
+        Dim patient = CType(cmbPatient.SelectedItem, DataRowView)
+        Dim consent = Data.Tables("Consents").NewRow()
+        consent("PatientID") = patient("PatientID")
+        consent("Patient") = patient("FullName")
+        consent("ProtocolID") = CType(cmbStudy.SelectedItem, DataRowView)("ProtocolID")
+        consent("Version") = txtVersion.Text.Trim()
+        consent("ConsentText") = rtxtConsentText.Text
+        consent("SignedUtc") = DateTime.UtcNow.ToString("o")
+        consent("Signer") = Environment.UserName
+        Signer.Sign(consent)
+        Data.Tables("Consents").Rows.Add(consent)
+        txtSignerPass.Clear()
+        Data.Audit("Consent signed", consent("Label").ToString())
+        Return Nothing
+    End Function
+
+    Private Sub btnExportConsent_Click(sender As Object, e As EventArgs) Handles btnExportConsent.Click
+        If SelectedRow(dgvConsents) Is Nothing Then
+            Warn("Select a signed consent to export.")
+            Return
+        End If
+        Using dialog As New SaveFileDialog With {.Filter = "Text files (*.txt)|*.txt", .FileName = "Consent.txt"}
+            If dialog.ShowDialog(Me) = DialogResult.OK Then ExportConsent(dialog.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Writes every field of the selected consent, then its text, to a text file.</summary>
+    Friend Sub ExportConsent(fileName As String)
+        Dim consent = SelectedRow(dgvConsents)
+        Dim fields = From column In consent.Table.Columns.Cast(Of DataColumn)()
+                     Where column.ColumnName <> "ConsentText" AndAlso column.Expression = ""
+                     Select column.ColumnName & ": " & consent(column).ToString()
+        File.WriteAllText(fileName, String.Join(Environment.NewLine, fields) & Environment.NewLine & Environment.NewLine & consent("ConsentText").ToString())
+        Data.Audit("Consent exported", consent("Label") & " to " & fileName)
+    End Sub
+
+    Private Sub GenerateNewRSAKeysToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerateNewRSAKeysToolStripMenuItem.Click
+        If MessageBox.Show("Generate a new RSA key pair for signing? Consents signed before stay verifiable.", Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then GenerateKeys()
+    End Sub
+
+    Friend Sub GenerateKeys()
+        Signer.GenerateKeys()
+        Data.Audit("RSA keys generated", "2048-bit key pair")
+    End Sub
 
 End Class

@@ -27,4 +27,28 @@ Friend Module TestForms
         Assert.Null(form.SaveStudy())
     End Sub
 
+    ''' <summary>Signs a consent for a new patient and study through the consent tab's fields.</summary>
+    Function SignConsent(form As Form1, lastName As String, protocolID As String) As DataRow
+        AddPatient(form, "Jane", lastName)
+        SaveStudy(form, protocolID, "Trial " & protocolID)
+        form.cmbPatient.SelectedIndex = form.cmbPatient.Items.Count - 1
+        form.cmbStudy.SelectedIndex = form.cmbStudy.Items.Count - 1
+        form.txtVersion.Text = "1.0"
+        form.rtxtConsentText.Text = "I agree, freely." & vbLf & "Second line."
+        form.txtSignerPass.Text = "secret"
+        Assert.Null(form.SignConsent())
+        Dim consents = form.Data.Tables("Consents")
+        Return consents.Rows(consents.Rows.Count - 1)
+    End Function
+
+    ''' <summary>Checks the stored hash and RSA signature of a consent independently of the program's own check.</summary>
+    Sub AssertSignatureChecksOut(consent As DataRow)
+        Dim signed = ConsentSigner.SignedText(consent)
+        Using sha = Security.Cryptography.SHA256.Create(), rsa As New Security.Cryptography.RSACryptoServiceProvider()
+            Assert.Equal(BitConverter.ToString(sha.ComputeHash(signed)).Replace("-", ""), consent("Hash"))
+            rsa.FromXmlString(consent("PublicKey").ToString())
+            Assert.True(rsa.VerifyData(signed, "SHA256", Convert.FromBase64String(consent("Signature").ToString())))
+        End Using
+    End Sub
+
 End Module

@@ -1,0 +1,41 @@
+''' <summary>
+''' The RSA key pair (2048 bits) that signs consents, kept in a key file in the data folder,
+''' and the SHA-256 hash and RSA signature of one fixed text form of a consent.
+''' </summary>
+Friend Class ConsentSigner
+
+    Private ReadOnly KeyFile As String
+    Private Key As New RSACryptoServiceProvider()
+
+    Public Sub New(keyFile As String)
+        Me.KeyFile = keyFile
+        If File.Exists(keyFile) Then Key.FromXmlString(File.ReadAllText(keyFile)) Else GenerateKeys()
+    End Sub
+
+    ''' <summary>Makes a new key pair and replaces the key file.</summary>
+    Public Sub GenerateKeys()
+        Key = New RSACryptoServiceProvider(2048)
+        Directory.CreateDirectory(Path.GetDirectoryName(KeyFile))
+        File.WriteAllText(KeyFile, Key.ToXmlString(True))
+    End Sub
+
+    ''' <summary>The fixed text form of a consent that its hash and its signature cover.</summary>
+    Public Shared Function SignedText(consent As DataRow) As Byte()
+        Dim fields = From column In {"PatientID", "Patient", "ProtocolID", "Version", "SignedUtc", "Signer", "ConsentText"} Select field = consent(column).ToString()
+        Return Encoding.UTF8.GetBytes(String.Join(vbLf, fields))
+    End Function
+
+    Public Shared Function Hash(consent As DataRow) As String
+        Using sha = SHA256.Create()
+            Return BitConverter.ToString(sha.ComputeHash(SignedText(consent))).Replace("-", "")
+        End Using
+    End Function
+
+    ''' <summary>Stores the consent's hash, its signature (SHA-256, PKCS#1, Base64) and the public key that checks it.</summary>
+    Public Sub Sign(consent As DataRow)
+        consent("Hash") = Hash(consent)
+        consent("Signature") = Convert.ToBase64String(Key.SignData(SignedText(consent), "SHA256"))
+        consent("PublicKey") = Key.ToXmlString(False)
+    End Sub
+
+End Class
