@@ -38,4 +38,16 @@ Friend Class ConsentSigner
         consent("PublicKey") = Key.ToXmlString(False)
     End Sub
 
+    ''' <summary>Checks the stored signature of a consent with the public key stored beside it.</summary>
+    Public Shared Function SignatureValid(consent As DataRow) As Boolean
+        Try
+            Using rsa As New RSACryptoServiceProvider()
+                rsa.FromXmlString(consent("PublicKey").ToString())
+                Return rsa.VerifyData(SignedText(consent), "SHA256", Convert.FromBase64String(consent("Signature").ToString()))
+            End Using
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+            Return False
+        End Try
+    End Function
+
 End Class

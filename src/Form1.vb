@@ -16,12 +16,13 @@ Partial Class Form1
         dgvPatients.Columns("FullName").Visible = False
         dgvStudies.DataSource = Data.Tables("Studies")
         dgvConsents.DataSource = Data.Tables("Consents")
-        dgvConsents.Columns("Label").Visible = False
         dgvAuditLogs.DataSource = Data.Tables("AuditLog")
         cmbPatient.DataSource = New DataView(Data.Tables("Patients"))
         cmbPatient.DisplayMember = "FullName"
         cmbStudy.DataSource = New DataView(Data.Tables("Studies"))
         cmbStudy.DisplayMember = "ProtocolID"
+        cmbAudit.DataSource = New DataView(Data.Tables("Consents"))
+        cmbAudit.DisplayMember = "Label"
     End Sub
 
     Private Sub Warn(message As String)
@@ -174,6 +175,62 @@ Partial Class Form1
     Friend Sub GenerateKeys()
         Signer.GenerateKeys()
         Data.Audit("RSA keys generated", "2048-bit key pair")
+    End Sub
+
+    Private Sub btnVerifyAudit_Click(sender As Object, e As EventArgs) Handles btnVerifyAudit.Click
+        VerifyConsent()
+    End Sub
+
+    ''' <summary>Checks the selected consent's hash and signature again, shows the report and audits the verdict.</summary>
+    Friend Sub VerifyConsent()
+        If cmbAudit.SelectedItem Is Nothing Then
+            rtxtReport.Text = "Select a signed consent to verify."
+            Return
+        End If
+        Dim consent = CType(cmbAudit.SelectedItem, DataRowView).Row
+        Dim hash = ConsentSigner.Hash(consent)
+        Dim hashMatches = hash = consent("Hash").ToString()
+        Dim signatureValid = ConsentSigner.SignatureValid(consent)
+        Dim verdict = If(hashMatches AndAlso signatureValid, "VALID", "INVALID")
+        rtxtReport.Text = String.Join(Environment.NewLine, {
+            "Consent " & consent("Label").ToString(),
+            "Signed " & consent("SignedUtc").ToString() & " by " & consent("Signer").ToString(),
+            "",
+            "Stored hash:     " & consent("Hash").ToString(),
+            "Recomputed hash: " & hash,
+            "SHA-256 hash check: " & If(hashMatches, "PASS", "FAIL"),
+            "RSA signature check (stored public key): " & If(signatureValid, "PASS", "FAIL"),
+            "",
+            "Verdict: " & verdict})
+        Data.Audit("Consent verified", consent("Label") & ": " & verdict)
+    End Sub
+
+    Private Sub ExportAuditLogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportAuditLogToolStripMenuItem.Click
+        Using dialog As New SaveFileDialog With {.Filter = "CSV files (*.csv)|*.csv", .FileName = "AuditLog.csv"}
+            If dialog.ShowDialog(Me) = DialogResult.OK Then ExportAuditLog(dialog.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Writes the whole audit trail to a CSV file: a header row, then one row an entry.</summary>
+    Friend Sub ExportAuditLog(fileName As String)
+        Dim log = Data.Tables("AuditLog")
+        Dim lines = {log.Columns.Cast(Of DataColumn)().Select(Function(column) column.ColumnName)}.Concat(
+                    log.Rows.Cast(Of DataRow)().Select(Function(row) row.ItemArray.Select(Function(value) value.ToString())))
+        File.WriteAllLines(fileName, lines.Select(Function(fields) String.Join(",", fields.Select(AddressOf CsvField))))
+        Data.Audit("Audit log exported", fileName)
+    End Sub
+
+    Private Shared Function CsvField(value As String) As String
+        If value.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return value
+        Return """" & value.Replace("""", """""") & """"
+    End Function
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        MessageBox.Show(Text & Environment.NewLine & "Patients, studies, e-signed consents and their audit trail.", "About", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
     End Sub
 
 End Class

@@ -2,8 +2,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub MainWindowOpensWithMenuAndFourTabs()
-        Using form As New Form1()
-            form.Show()
+        Using form = OpenForm()
             Assert.Equal({"&File", "&Tools", "&Help"}, form.MainMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray())
             Assert.Equal({"Patient Management", "Clinical Studies", "Consent Management", "Audit & Verification"},
                          form.MainTabControl.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToArray())
