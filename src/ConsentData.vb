@@ -36,7 +36,6 @@ Friend Class ConsentData
     ''' <summary>Appends an entry to the audit trail and writes the data file. Entries are never edited or deleted.</summary>
     Public Sub Audit(action As String, details As String)
         Tables("AuditLog").Rows.Add(Nothing, DateTime.UtcNow.ToString("o"), Environment.UserName, action, details)
-        Directory.CreateDirectory(Path.GetDirectoryName(DataFile))
         WriteXml(DataFile, XmlWriteMode.WriteSchema)
     End Sub
 

@@ -15,7 +15,6 @@ Friend Class ConsentSigner
     ''' <summary>Makes a new key pair and replaces the key file.</summary>
     Public Sub GenerateKeys()
         Key = New RSACryptoServiceProvider(2048)
-        Directory.CreateDirectory(Path.GetDirectoryName(KeyFile))
         File.WriteAllText(KeyFile, Key.ToXmlString(True))
     End Sub
 

@@ -10,6 +10,7 @@ Partial Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Directory.CreateDirectory(DataFolder)
         Data = New ConsentData(DataFolder)
         Signer = New ConsentSigner(Path.Combine(DataFolder, "SigningKey.xml"))
         dgvPatients.DataSource = Data.Tables("Patients")
@@ -25,8 +26,9 @@ Partial Class Form1
         cmbAudit.DisplayMember = "Label"
     End Sub
 
+    ''' <summary>Shows a warning, if there is one to show.</summary>
     Private Sub Warn(message As String)
-        MessageBox.Show(message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        If message IsNot Nothing Then MessageBox.Show(message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub
 
     Private Shared Function SelectedRow(grid As DataGridView) As DataRow
@@ -54,8 +56,7 @@ Partial Class Form1
     End Sub
 
     Private Sub btnSavePatient_Click(sender As Object, e As EventArgs) Handles btnSavePatient.Click
-        Dim problem = SavePatient()
-        If problem IsNot Nothing Then Warn(problem)
+        Warn(SavePatient())
     End Sub
 
     ''' <summary>Adds a patient when no row is selected, else updates the selected one. Returns why it refused, or Nothing.</summary>
@@ -101,8 +102,7 @@ Partial Class Form1
     End Sub
 
     Private Sub btnSaveStudy_Click(sender As Object, e As EventArgs) Handles btnSaveStudy.Click
-        Dim problem = SaveStudy()
-        If problem IsNot Nothing Then Warn(problem)
+        Warn(SaveStudy())
     End Sub
 
     ''' <summary>Adds the study, or updates the one with the same protocol ID. Returns why it refused, or Nothing.</summary>
@@ -122,8 +122,7 @@ Partial Class Form1
     End Function
 
     Private Sub btnSignConsent_Click(sender As Object, e As EventArgs) Handles btnSignConsent.Click
-        Dim problem = SignConsent()
-        If problem IsNot Nothing Then Warn(problem)
+        Warn(SignConsent())
     End Sub
 
     ''' <summary>Signs and stores a consent; the password is required but never stored. Returns why it refused, or Nothing.</summary>
