@@ -74,11 +74,11 @@ Partial Class Form1
         Me.SplitContainerAudit = New System.Windows.Forms.SplitContainer()
         Me.dgvAuditLogs = New System.Windows.Forms.DataGridView()
         Me.grpVerification = New System.Windows.Forms.GroupBox()
-        Me.btnVerifyAudit = New System.Windows.Forms.Button()
+        Me.btnVerifyConsent = New System.Windows.Forms.Button()
         Me.rtxtReport = New System.Windows.Forms.RichTextBox()
         Me.lblResult = New System.Windows.Forms.Label()
-        Me.cmbAudit = New System.Windows.Forms.ComboBox()
-        Me.lblSelectAudit = New System.Windows.Forms.Label()
+        Me.cmbConsentToVerify = New System.Windows.Forms.ComboBox()
+        Me.lblConsentToVerify = New System.Windows.Forms.Label()
         Me.MainStatusStrip = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
@@ -606,11 +606,11 @@ Partial Class Form1
         '
         'grpVerification
         '
-        Me.grpVerification.Controls.Add(Me.btnVerifyAudit)
+        Me.grpVerification.Controls.Add(Me.btnVerifyConsent)
         Me.grpVerification.Controls.Add(Me.rtxtReport)
         Me.grpVerification.Controls.Add(Me.lblResult)
-        Me.grpVerification.Controls.Add(Me.cmbAudit)
-        Me.grpVerification.Controls.Add(Me.lblSelectAudit)
+        Me.grpVerification.Controls.Add(Me.cmbConsentToVerify)
+        Me.grpVerification.Controls.Add(Me.lblConsentToVerify)
         Me.grpVerification.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grpVerification.Location = New System.Drawing.Point(0, 0)
         Me.grpVerification.Name = "grpVerification"
@@ -619,16 +619,16 @@ Partial Class Form1
         Me.grpVerification.TabStop = False
         Me.grpVerification.Text = "Cryptographic Verification"
         '
-        'lblSelectAudit
+        'lblConsentToVerify
         '
-        Me.lblSelectAudit.AutoSize = True
-        Me.lblSelectAudit.Location = New System.Drawing.Point(20, 30)
-        Me.lblSelectAudit.Text = "Select Consent:"
+        Me.lblConsentToVerify.AutoSize = True
+        Me.lblConsentToVerify.Location = New System.Drawing.Point(20, 30)
+        Me.lblConsentToVerify.Text = "Select Consent:"
         '
-        'cmbAudit
+        'cmbConsentToVerify
         '
-        Me.cmbAudit.Location = New System.Drawing.Point(150, 27)
-        Me.cmbAudit.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbConsentToVerify.Location = New System.Drawing.Point(150, 27)
+        Me.cmbConsentToVerify.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'lblResult
         '
@@ -642,11 +642,11 @@ Partial Class Form1
         Me.rtxtReport.Size = New System.Drawing.Size(430, 400)
         Me.rtxtReport.ReadOnly = True
         '
-        'btnVerifyAudit
+        'btnVerifyConsent
         '
-        Me.btnVerifyAudit.Location = New System.Drawing.Point(20, 510)
-        Me.btnVerifyAudit.Size = New System.Drawing.Size(150, 30)
-        Me.btnVerifyAudit.Text = "Verify Signature"
+        Me.btnVerifyConsent.Location = New System.Drawing.Point(20, 510)
+        Me.btnVerifyConsent.Size = New System.Drawing.Size(150, 30)
+        Me.btnVerifyConsent.Text = "Verify Signature"
         '
         'MainStatusStrip
         '
@@ -752,11 +752,8 @@ Partial Class Form1
     Friend WithEvents lblSelectPatient As System.Windows.Forms.Label
     Friend WithEvents txtVersion As System.Windows.Forms.TextBox
     Friend WithEvents lblVersion As System.Windows.Forms.Label
-    Friend WithEvents btnVerifyAudit As System.Windows.Forms.Button
     Friend WithEvents rtxtReport As System.Windows.Forms.RichTextBox
     Friend WithEvents lblResult As System.Windows.Forms.Label
-    Friend WithEvents cmbAudit As System.Windows.Forms.ComboBox
-    Friend WithEvents lblSelectAudit As System.Windows.Forms.Label
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
 End Class

@@ -22,8 +22,8 @@ Partial Class Form1
         cmbPatient.DisplayMember = "FullName"
         cmbStudy.DataSource = New DataView(Data.Tables("Studies"))
         cmbStudy.DisplayMember = "ProtocolID"
-        cmbAudit.DataSource = New DataView(Data.Tables("Consents"))
-        cmbAudit.DisplayMember = "Label"
+        cmbConsentToVerify.DataSource = New DataView(Data.Tables("Consents"))
+        cmbConsentToVerify.DisplayMember = "Label"
     End Sub
 
     ''' <summary>Shows a warning, if there is one to show.</summary>
@@ -176,17 +176,17 @@ Partial Class Form1
         Data.Audit("RSA keys generated", "2048-bit key pair")
     End Sub
 
-    Private Sub btnVerifyAudit_Click(sender As Object, e As EventArgs) Handles btnVerifyAudit.Click
+    Private Sub btnVerifyConsent_Click(sender As Object, e As EventArgs) Handles btnVerifyConsent.Click
         VerifyConsent()
     End Sub
 
     ''' <summary>Checks the selected consent's hash and signature again, shows the report and audits the verdict.</summary>
     Friend Sub VerifyConsent()
-        If cmbAudit.SelectedItem Is Nothing Then
+        If cmbConsentToVerify.SelectedItem Is Nothing Then
             rtxtReport.Text = "Select a signed consent to verify."
             Return
         End If
-        Dim consent = CType(cmbAudit.SelectedItem, DataRowView).Row
+        Dim consent = CType(cmbConsentToVerify.SelectedItem, DataRowView).Row
         Dim hash = ConsentSigner.Hash(consent)
         Dim hashMatches = hash = consent("Hash").ToString()
         Dim signatureValid = ConsentSigner.SignatureValid(consent)

@@ -4,7 +4,7 @@ Public Class VerificationTests
     Public Sub AnIntactConsentVerifiesValid()
         Using form = OpenForm()
             SignConsent(form, "Doe", "P-001")
-            form.cmbAudit.SelectedIndex = 0
+            form.cmbConsentToVerify.SelectedIndex = 0
             form.VerifyConsent()
             Assert.EndsWith("Verdict: VALID", form.rtxtReport.Text)
             Assert.Equal({"Consent verified", "#1 Jane Doe / P-001 v1.0: VALID"}, {LastAudit(form)("Action"), LastAudit(form)("Details")})
@@ -21,7 +21,7 @@ Public Class VerificationTests
         Dim dataFile = Path.Combine(folder, "ConsentData.xml")
         File.WriteAllText(dataFile, File.ReadAllText(dataFile).Replace("I agree, freely.", "I agree."))
         Using form = OpenForm(folder)
-            form.cmbAudit.SelectedIndex = 0
+            form.cmbConsentToVerify.SelectedIndex = 0
             form.VerifyConsent()
             Assert.Contains("SHA-256 hash check: FAIL", form.rtxtReport.Text)
             Assert.EndsWith("Verdict: INVALID", form.rtxtReport.Text)
