@@ -671,7 +671,6 @@ Partial Class Form1
         Me.Controls.Add(Me.MainTabControl)
         Me.Controls.Add(Me.MainStatusStrip)
         Me.Controls.Add(Me.MainMenuStrip)
-        Me.MainMenuStrip.PerformLayout()
         Me.MinimumSize = New System.Drawing.Size(900, 600)
         Me.Name = "Form1"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
